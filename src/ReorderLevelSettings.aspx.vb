@@ -663,7 +663,7 @@ Partial Public Class ReorderLevelSettings
         Clear()
     End Sub
 
-    Protected Sub SaveButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SaveButton.Click
+    Protected Sub SaveButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SaveButton.Click, btnSave.Click
         Dim objReorderSettingsDto As New ReorderSettingsDto
         Dim objIndentBLL As New IndentBLL
         Dim bDbResult As Boolean = False

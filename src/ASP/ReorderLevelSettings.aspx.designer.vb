@@ -109,6 +109,11 @@ Namespace ASP
             parser.AddParsedSubObject(link4)
             link5 = Me.__BuildControlPaginationCss()
             parser.AddParsedSubObject(link5)
+            parser.AddParsedSubObject(New LiteralControl(vbCrLf &
+                "    <script src=""../node_modules/jquery/dist/jquery.min.js"" type=""text/javascript""></script>" & vbCrLf &
+                "    <script type=""text/javascript"">var require = function () { return jQuery; };</script>" & vbCrLf &
+                "    <script src=""../node_modules/jquery-ui/jquery-ui.js"" type=""text/javascript""></script>" & vbCrLf &
+                "    <script src=""ReorderLevelSettings.js"" type=""text/javascript""></script>" & vbCrLf))
             Return ctrl
         End Function
 

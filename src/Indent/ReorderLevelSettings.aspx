@@ -10,6 +10,11 @@
     <link href="../css/EMRStyle.css" rel="stylesheet" type="text/css" />
     <link href="../jqueryui/css/cupertino/jquery-ui-1.10.0.custom.css" rel="stylesheet" type="text/css" />
     <link href="../CSS/jquery-DT-pagination.css" rel="stylesheet" type="text/css" />
+    <script src="../node_modules/jquery/dist/jquery.min.js" type="text/javascript"></script>
+    <%-- The npm package's jquery-ui.js opens with require('jquery'); here that is the page's jQuery. --%>
+    <script type="text/javascript">var require = function () { return jQuery; };</script>
+    <script src="../node_modules/jquery-ui/jquery-ui.js" type="text/javascript"></script>
+    <script src="ReorderLevelSettings.js" type="text/javascript"></script>
 </head>
 <body>
     <form id="StoreRequisition" runat="server">
