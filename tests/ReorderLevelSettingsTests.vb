@@ -156,16 +156,46 @@ Public Class ReorderLevelSettingsTests
         Dim oSession As SiteSession = SessionWithSales(sSold, sUnsold, sModule)
         oSession.Post("btnLoad", Entries("01/05/2001", "11/05/2001"))
         Dim sMedium As String = oSession.FieldName("$txtRMed")
+        Sql("INSERT INTO reorder_setting VALUES (@p0, @p1, 1, 1, 1, 1, 1)", sModule, sSold)
 
         oSession.Post("", New Dictionary(Of String, String) From {{sMedium, "12"}, {"SaveButton", "Save"}})
         Assert.Contains("ShowError('Warning','Minimum Reorder Level cannot be greater than Medium Reorder Level')", oSession.Html)
-        Assert.Null(Setting(sModule, sSold))
+        Assert.Contains("ChagePageView();", oSession.Html)
+        Assert.Equal("1,1,1,1,1", Setting(sModule, sSold))
 
         oSession.Post("", New Dictionary(Of String, String) From {{sMedium, "17.5"}, {"SaveButton", "Save"}})
         Assert.Contains("ShowError('Info','Data Saved')", oSession.Html)
         Assert.Equal("10,28,13,17.5,19", Setting(sModule, sSold))
         Assert.Empty(oSession.Values("$hdnItCode"))
         Assert.Empty(oSession.Values("$hdnMedCatCode"))
+    End Sub
+
+    <Fact>
+    Public Sub Save_StoresNoRowWhenOneRowFailsAndShowsUnableToSave()
+        Dim sModule As String = NewCode()
+        Dim sSold As String = Nothing, sUnsold As String = Nothing
+        Dim oSession As SiteSession = SessionWithSales(sSold, sUnsold, sModule)
+        Sql("INSERT INTO pharmacy_sale VALUES (@p0, @p1, 5)", sUnsold, #5/2/2001#)
+        oSession.Post("btnLoad", Entries("01/05/2001", "11/05/2001"))
+        Assert.Equal(2, oSession.Values("$hdnItCode").Count)
+
+        ' The second row names an item that does not exist, so the database refuses it.
+        oSession.Post("", New Dictionary(Of String, String) From {{oSession.FieldNames("$hdnItCode")(1), "missing"}, {"SaveButton", "Save"}})
+        Assert.Contains("ShowError('Error','Unable to save')", oSession.Html)
+        Assert.Equal(0L, Sql("SELECT count(*) FROM reorder_setting WHERE module = @p0", sModule))
+    End Sub
+
+    <Fact>
+    Public Sub Process_TakesEveryCategoryWhenAllAreChosenAndASingleDayAsOne()
+        Dim dtDay As Date = #1/1/1950#.AddDays(New Random().Next(20000))
+        Dim sCategory As String = NewCode(), sItem As String = NewCode()
+        AddCategory(sCategory, "All " & sCategory)
+        AddItem(sItem, "Item " & sItem, sCategory, (dtDay, 7D))
+        Dim oSession As SiteSession = SiteSession.SignedIn(NewCode())
+        oSession.Post("chkAll", New Dictionary(Of String, String) From {{"chkAll", "on"}})
+        oSession.Post("btnLoad", Entries(dtDay.ToString("dd/MM/yyyy"), dtDay.ToString("dd/MM/yyyy")))
+        Assert.Equal({sItem}, oSession.Values("$hdnItCode"))
+        Assert.Equal({"21"}, oSession.Values("$txtMin"))
     End Sub
 
     <Fact>

@@ -82,9 +82,14 @@ Public Class SiteSession
             Select(Function(m) If(Attribute(m.Value, "value"), "")).ToList()
     End Function
 
-    ''' <summary>The name of the first field whose name ends with the suffix.</summary>
+    ''' <summary>The names of the fields whose names end with the suffix, in page order.</summary>
+    Public Function FieldNames(ByVal sNameSuffix As String) As List(Of String)
+        Return Regex.Matches(Html, "name=""([^""]*" & Regex.Escape(sNameSuffix) & ")""").Cast(Of Match)().
+            Select(Function(m) m.Groups(1).Value).ToList()
+    End Function
+
     Public Function FieldName(ByVal sNameSuffix As String) As String
-        Return Regex.Matches(Html, "name=""([^""]*" & Regex.Escape(sNameSuffix) & ")""").Cast(Of Match)().First().Groups(1).Value
+        Return FieldNames(sNameSuffix).First()
     End Function
 
     Private Shared Function Attribute(ByVal sTag As String, ByVal sName As String) As String
