@@ -33,8 +33,7 @@ Public Class ClientSideTests
         AddCategory(sCategory, "Vs " & sCategory)
         AddItem(sItem, "Item " & sItem, sCategory, (#6/2/2002#, 10D))
         Dim oSession As SiteSession = SiteSession.SignedIn(sModule)
-        oSession.ClickImage(oSession.FieldName("StoreReqImagebtnAdd"), New Dictionary(Of String, String) From {
-            {oSession.FieldName("txt_MedCat"), "Vs " & sCategory}, {oSession.FieldName("hdnFooterMedCatCode"), sCategory}})
+        ReorderLevelSettingsTests.AddOnPage(oSession, sCategory, "Vs " & sCategory)
         oSession.Post("btnLoad", New Dictionary(Of String, String) From {{"txtFromDate", "01/06/2002"}, {"txtToDate", "03/06/2002"},
             {"txtMin", "1"}, {"txtMax", "5"}, {"txtRMin", "2"}, {"txtRMed", "3"}, {"txtRMax", "4"}})
 

@@ -38,7 +38,7 @@ Public Class ReorderLevelSettingsTests
         Return oSession
     End Function
 
-    Private Shared Sub AddOnPage(ByVal oSession As SiteSession, ByVal sCode As String, ByVal sName As String)
+    Friend Shared Sub AddOnPage(ByVal oSession As SiteSession, ByVal sCode As String, ByVal sName As String)
         oSession.ClickImage(oSession.FieldName("StoreReqImagebtnAdd"), New Dictionary(Of String, String) From {
             {oSession.FieldName("txt_MedCat"), sName}, {oSession.FieldName("hdnFooterMedCatCode"), sCode}})
     End Sub
