@@ -122,11 +122,11 @@ Public Module Database
         Return Guid.NewGuid().ToString("N").Substring(0, 12)
     End Function
 
-    ''' <summary>Adds a category with items; each item is (code, name, sales as (date, quantity)…).</summary>
     Public Sub AddCategory(ByVal sCode As String, ByVal sName As String)
         Sql("INSERT INTO medicine_category (mc_code, mcc_desc) VALUES (@p0, @p1)", sCode, sName)
     End Sub
 
+    ''' <summary>Adds an item of the category with its sales, each a (day, quantity).</summary>
     Public Sub AddItem(ByVal sCode As String, ByVal sName As String, ByVal sCategory As String, ByVal ParamArray oSales() As (Day As Date, Quantity As Decimal))
         Sql("INSERT INTO item (it_code, itc_desc, mc_code) VALUES (@p0, @p1, @p2)", sCode, sName, sCategory)
         For Each oSale In oSales
