@@ -185,7 +185,7 @@ Partial Public Class ReorderLevelSettings
                 End With
         End Select
 
-        GF.RunScript(Me, "$('#RptrStoreRequestTable_txt_MedCat').focus();", False)
+        GF.RunScript(Me, "$('#" + RptrMedCategory.Controls(RptrMedCategory.Controls.Count - 1).Controls(0).FindControl("txt_MedCat").ClientID + "').focus();", False)
     End Sub
     Protected Sub chkAll_CheckedChanged(sender As Object, e As EventArgs) Handles chkAll.CheckedChanged
         If chkAll.Checked Then
@@ -571,10 +571,13 @@ Partial Public Class ReorderLevelSettings
             Dim dtToDate As Date
             _genFun.ConvertToDate(txtFromDate.Value, dtFromDate, "dd/MM/yyyy")
             _genFun.ConvertToDate(txtToDate.Value, dtToDate, "dd/MM/yyyy")
-            ' Only the dates, the categories and, below, the item codes are put into the DTO here.
-            ' The multipliers are not set on it in this method.
             objReorderSettingsDto.ReorderFromDate = dtFromDate
             objReorderSettingsDto.ReorderToDate = dtToDate
+            objReorderSettingsDto.ReorderMin = txtMin.Value
+            objReorderSettingsDto.ReorderMax = txtMax.Value
+            objReorderSettingsDto.ReorderRMin = txtRMin.Value
+            objReorderSettingsDto.ReorderRMed = txtRMed.Value
+            objReorderSettingsDto.ReorderRMax = txtRMax.Value
             Dim DivDays As Integer = DateDiff("d", dtFromDate, dtToDate)
             If DivDays = 0 Then
                 DivDays = 1
@@ -611,9 +614,9 @@ Partial Public Class ReorderLevelSettings
                 Else
                     _genFun.RunScript(Me, "ShowError('Error','Unable to save')", False)
                 End If
-                ' This returns True whether or not the save succeeded. The success or failure
-                ' message is already sent by the script above.
-                Return True
+                ' The success or failure message is already sent by the script above. The caller fills
+                ' the header only for True.
+                Return DbResult
 
             Else
                 Return "NoData"
@@ -842,8 +845,9 @@ Partial Public Class ReorderLevelSettings
             End If
 
         Catch ex As Exception
-            ' The exception is logged and no message reaches the user.
             _genFun.AddToLogFile("Method : " + Reflection.MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + HttpContext.Current.Request.RawUrl, ex, "", "")
+            _genFun.RunScript(Me, "ShowError('Error','Unable to save')", False)
+            _genFun.RunScript(Me, "ChagePageView();", True)
         End Try
 
     End Sub
