@@ -39,8 +39,7 @@ Public Class ClientSideTests
 
         oSession.Post("", New Dictionary(Of String, String) From {{"btnSave", "Save [Alt+S]"}})
         Assert.Contains("ShowError('Info','Data Saved')", oSession.Html)
-        Assert.Equal("5,25,10,15,20", CStr(Sql("SELECT concat_ws(',', min_stock, max_stock, min_rol, med_rol, max_rol) " &
-                                                "FROM reorder_setting WHERE module = @p0 AND it_code = @p1", sModule, sItem)))
+        Assert.Equal("5,25,10,15,20", ReorderLevelSettingsTests.Setting(sModule, sItem))
     End Sub
 
 End Class

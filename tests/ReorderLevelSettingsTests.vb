@@ -43,7 +43,7 @@ Public Class ReorderLevelSettingsTests
             {oSession.FieldName("txt_MedCat"), sName}, {oSession.FieldName("hdnFooterMedCatCode"), sCode}})
     End Sub
 
-    Private Shared Function Setting(ByVal sModule As String, ByVal sItem As String) As String
+    Friend Shared Function Setting(ByVal sModule As String, ByVal sItem As String) As String
         Return CStr(Sql("SELECT concat_ws(',', min_stock, max_stock, min_rol, med_rol, max_rol) FROM reorder_setting " &
                         "WHERE module = @p0 AND it_code = @p1", sModule, sItem))
     End Function
