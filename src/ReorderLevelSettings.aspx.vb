@@ -93,7 +93,7 @@ Partial Public Class ReorderLevelSettings
     ''' The repeater keeps no data source between postbacks. Its rows are rebuilt from each item's
     ''' hidden fields before anything is added or removed.
     ''' </summary>
-    Protected Sub RptrStoreRequestTable_ItemCommand(ByVal source As Object, ByVal e As RepeaterCommandEventArgs) Handles RptrMedCategory.ItemCommand
+    Protected Sub RptrMedCategory_ItemCommand(ByVal source As Object, ByVal e As RepeaterCommandEventArgs) Handles RptrMedCategory.ItemCommand
         Dim i As Integer = 0
         Dim dt As New DataTable
         Dim dr As DataRow
