@@ -113,7 +113,7 @@ Partial Public Class ReorderLevelSettings
                         Exit Sub
                     End If
                 End With
-                With CType(RptrMedCategory, Repeater)
+                With RptrMedCategory
                     dt.Clear()
                     For i = 0 To RptrMedCategory.Items.Count - 1
                         dr = dt.NewRow
@@ -156,7 +156,7 @@ Partial Public Class ReorderLevelSettings
                 RptrMedCategory.Controls(RptrMedCategory.Controls.Count - 1).Controls(0).FindControl("txt_MedCat").Focus()
                 ViewState("MedCatCode") = dvTable
             Case "DeleteRow"
-                With CType(RptrMedCategory, Repeater)
+                With RptrMedCategory
                     dt.Clear()
                     For i = 0 To RptrMedCategory.Items.Count - 1
                         dr = dt.NewRow
@@ -174,7 +174,7 @@ Partial Public Class ReorderLevelSettings
                 dt.AcceptChanges()
                 RptrMedCategory.DataSource = dt
                 RptrMedCategory.DataBind()
-                With CType(RptrMedCategory, Repeater)
+                With RptrMedCategory
                     RptrMedCategory.Controls(RptrMedCategory.Controls.Count - 1).Controls(0).FindControl("txt_MedCat").Focus()
                 End With
             Case "ClearTxt"
