@@ -38,13 +38,13 @@ Public Class SiteSession
     ''' <summary>The form's fields as the browser would send them: text, hidden and checked boxes.</summary>
     Public Function Fields() As Dictionary(Of String, String)
         Dim oFields As New Dictionary(Of String, String)
-        For Each oInput As Match In Regex.Matches(Html, "<input\b[^>]*>")
-            Dim sType As String = Attribute(oInput.Value, "type")
-            Dim sName As String = Attribute(oInput.Value, "name")
+        For Each sInput As String In Inputs("")
+            Dim sType As String = Attribute(sInput, "type")
+            Dim sName As String = Attribute(sInput, "name")
             If sName Is Nothing Then Continue For
             If sType = "text" OrElse sType = "hidden" Then
-                oFields(sName) = If(Attribute(oInput.Value, "value"), "")
-            ElseIf sType = "checkbox" AndAlso oInput.Value.Contains("checked=") Then
+                oFields(sName) = If(Attribute(sInput, "value"), "")
+            ElseIf sType = "checkbox" AndAlso sInput.Contains("checked=") Then
                 oFields(sName) = "on"
             End If
         Next
@@ -77,19 +77,22 @@ Public Class SiteSession
 
     ''' <summary>The values of the fields whose names end with the suffix, in page order.</summary>
     Public Function Values(ByVal sNameSuffix As String) As List(Of String)
-        Return Regex.Matches(Html, "<input\b[^>]*>").Cast(Of Match)().
-            Where(Function(m) If(Attribute(m.Value, "name"), "").EndsWith(sNameSuffix)).
-            Select(Function(m) If(Attribute(m.Value, "value"), "")).ToList()
+        Return Inputs(sNameSuffix).Select(Function(sInput) If(Attribute(sInput, "value"), "")).ToList()
     End Function
 
     ''' <summary>The names of the fields whose names end with the suffix, in page order.</summary>
     Public Function FieldNames(ByVal sNameSuffix As String) As List(Of String)
-        Return Regex.Matches(Html, "name=""([^""]*" & Regex.Escape(sNameSuffix) & ")""").Cast(Of Match)().
-            Select(Function(m) m.Groups(1).Value).ToList()
+        Return Inputs(sNameSuffix).Select(Function(sInput) Attribute(sInput, "name")).ToList()
     End Function
 
     Public Function FieldName(ByVal sNameSuffix As String) As String
         Return FieldNames(sNameSuffix).First()
+    End Function
+
+    ''' <summary>The page's input tags whose names end with the suffix, in page order.</summary>
+    Private Function Inputs(ByVal sNameSuffix As String) As IEnumerable(Of String)
+        Return Regex.Matches(Html, "<input\b[^>]*>").Cast(Of Match)().Select(Function(m) m.Value).
+            Where(Function(sInput) If(Attribute(sInput, "name"), "").EndsWith(sNameSuffix))
     End Function
 
     Private Shared Function Attribute(ByVal sTag As String, ByVal sName As String) As String
